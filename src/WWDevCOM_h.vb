@@ -512,7 +512,7 @@ Module WWDevCOM_h
                         End If
                     Next
                     If userword > "" Then
-                        Dim thes As New Bitmap(myPath & "\ButHot.bmp")
+                        Dim thes As New Bitmap(IO.Path.GetFullPath(myPath & "\ButHot.bmp"))
                         MainFrm.lblThesaurus.Image = thes
                         ' Drops the trailing ", ". For example, "Synonym, Similar, " becomes
                         ' "Synonym, Similar".

@@ -30,7 +30,7 @@ Partial Public Class frmMain
         ButtonArray(Military) = "\minPushed.jpg"
         ButtonArray(Emotion) = "\ButHot.bmp"
         For M = 0 To Emotion
-            GrBut = New System.Drawing.Bitmap(myPath & ButtonArray(M))
+            GrBut = New System.Drawing.Bitmap(IO.Path.GetFullPath(myPath & ButtonArray(M)))
             ButtonGG = System.Drawing.Graphics.FromImage(GrBut)
 
             ButtonGG.DrawImage(GrBut, 0, 0, GrBut.Width, GrBut.Height)
