@@ -9,13 +9,25 @@ Module Player
     Sub Start()
         If started Then Return
         started = True
-        Dim program As New Thread(AddressOf main) With {.IsBackground = True}
+        Dim running As New ManualResetEvent(False)
+        ' The module, and with it the forms, is first touched on the program's own thread, in main.
+        ' The program runs once its message loop waits for input.
+        Dim program As New Thread(Sub()
+                                      AddHandler Application.Idle, Sub() running.Set()
+                                      main()
+                                  End Sub) With {.IsBackground = True}
         program.SetApartmentState(ApartmentState.STA)
         program.Start()
-        Do Until MainFrm.IsHandleCreated AndAlso OnUi(Function() MainFrm.Visible)
-            Thread.Sleep(50)
-        Loop
+        running.WaitOne()
     End Sub
+
+    ''' <summary>
+    ''' A test's own run of the program, in an application domain of its own, that it may end.
+    ''' </summary>
+    Function OwnRun(Of T As MarshalByRefObject)() As T
+        Dim domain = AppDomain.CreateDomain(GetType(T).Name, Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Return CType(domain.CreateInstanceAndUnwrap(GetType(T).Assembly.FullName, GetType(T).FullName), T)
+    End Function
 
     Function OnUi(Of T)(ByVal f As Func(Of T)) As T
         Return CType(MainFrm.Invoke(f), T)
