@@ -34,6 +34,8 @@ Public Class WWDev
     Private baseWord As String
     Private senses() As String = {}
     Private selectedSense As Integer
+    ' The answers for the current lookup, by relation, since the game asks for each list item apart.
+    Private answers As New Dictionary(Of Integer, List(Of String))
 
     Public Sub Open(ByVal path As String)
         folder = path
@@ -55,6 +57,7 @@ Public Class WWDev
         selectedSense = sense
         baseWord = Nothing
         senses = New String() {}
+        answers.Clear()
         If ofWordType < 0 OrElse ofWordType >= TypeFiles.Length Then Exit Sub
 
         Dim index = LoadIndex(TypeFiles(ofWordType))
@@ -91,7 +94,10 @@ Public Class WWDev
     ''' the selected sense gives for relations 0 to 12. Anything else has none.
     ''' </summary>
     Private Function Related(ByVal ofRelation As Integer) As List(Of String)
-        Dim words As New List(Of String)
+        Dim words As List(Of String) = Nothing
+        If answers.TryGetValue(ofRelation, words) Then Return words
+        words = New List(Of String)
+        answers(ofRelation) = words
         If ofRelation = Definitions Then
             For Each offset In senses
                 words.Add(StripExamples(ReadSynset(TypeFiles(wordType), offset).Split(New String() {"| "}, 2, StringSplitOptions.None)(1)))
@@ -99,10 +105,10 @@ Public Class WWDev
         ElseIf ofRelation >= FirstRoots And ofRelation <= LastRoots Then
             If baseWord IsNot Nothing Then words.Add(baseWord)
         ElseIf ofRelation < RelationPointers.Length And selectedSense >= 0 And selectedSense < senses.Length Then
-            Dim synset = SynsetWords(TypeFiles(wordType), senses(selectedSense))
+            Dim fields = ReadSynset(TypeFiles(wordType), senses(selectedSense)).Split(" "c)
+            Dim synset = SynsetWords(fields)
             Dim own = synset.IndexOf(baseWord) + 1
             If ofRelation = 0 Then words.AddRange(synset.Where(Function(w) w <> baseWord))
-            Dim fields = ReadSynset(TypeFiles(wordType), senses(selectedSense)).Split(" "c)
             Dim p = 4 + 2 * Convert.ToInt32(fields(3), 16)
             For k = 0 To CInt(fields(p)) - 1
                 Dim symbol = fields(p + 1 + 4 * k), target = fields(p + 2 + 4 * k)
@@ -111,7 +117,7 @@ Public Class WWDev
                 ' A pointer between two words (not 0000) belongs to its source word alone.
                 Dim source = Convert.ToInt32(sourceTarget.Substring(0, 2), 16)
                 If source <> 0 And source <> own Then Continue For
-                Dim targetWords = SynsetWords(FileOfPos(fields(p + 3 + 4 * k)), target)
+                Dim targetWords = SynsetWords(ReadSynset(FileOfPos(fields(p + 3 + 4 * k)), target).Split(" "c))
                 If source = 0 Then
                     words.AddRange(targetWords.Where(Function(w) Not words.Contains(w)))
                 Else
@@ -128,8 +134,7 @@ Public Class WWDev
         Return TypeFiles("nvar".IndexOf(If(pos = "s", "a", pos)))
     End Function
 
-    Private Function SynsetWords(ByVal typeFile As String, ByVal offset As String) As List(Of String)
-        Dim fields = ReadSynset(typeFile, offset).Split(" "c)
+    Private Shared Function SynsetWords(ByVal fields() As String) As List(Of String)
         Dim words As New List(Of String)
         For i = 0 To Convert.ToInt32(fields(3), 16) - 1
             words.Add(CleanWord(fields(4 + 2 * i)))
