@@ -36,8 +36,8 @@ Public Class ClosingTests
     ''' tells whether every form is then closed.
     ''' </summary>
     Private Function ClickEnds(ByVal control As Control) As Boolean
-        Raise(control, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-        MainFrm.BeginInvoke(Sub() GetType(Control).GetMethod("OnMouseUp", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)}))
+        Raise(control, "MouseDown", Inside)
+        MainFrm.BeginInvoke(Sub() Fire(control, "MouseUp", Inside))
         For i = 1 To 100
             If Application.OpenForms.Count = 0 Then Return True
             Thread.Sleep(50)

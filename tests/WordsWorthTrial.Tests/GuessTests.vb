@@ -37,9 +37,9 @@ Public Class GuessTests
         Assert.NotNull(OnUi(Function() MainFrm.lblThesaurus.Image))
         WaitForTimer()
 
-        Raise(MainFrm.lblThesaurus, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Raise(MainFrm.lblThesaurus, "MouseDown", Inside)
         Assert.True(OnUi(Function() MainFrm.lblRelation.Visible))
-        Raise(MainFrm.lblThesaurus, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Raise(MainFrm.lblThesaurus, "MouseUp", Inside)
         Assert.False(OnUi(Function() MainFrm.lblRelation.Visible))
     End Sub
 

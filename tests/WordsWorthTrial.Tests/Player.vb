@@ -38,18 +38,28 @@ Module Player
     End Sub
 
     ''' <summary>
-    ''' Raises a control's event through its own On method, as Windows Forms does for input.
+    ''' A mouse event at a point inside a label.
     ''' </summary>
+    Public ReadOnly Inside As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+
+    ''' <summary>
+    ''' Raises a control's event through its own On method, as Windows Forms does for input. Call it
+    ''' on the program's thread.
+    ''' </summary>
+    Sub Fire(ByVal control As Control, ByVal name As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, New Object() {args})
+    End Sub
+
     Sub Raise(ByVal control As Control, ByVal name As String, ByVal args As EventArgs)
-        OnUi(Sub() GetType(Control).GetMethod("On" & name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, New Object() {args}))
+        OnUi(Sub() Fire(control, name, args))
     End Sub
 
     ''' <summary>
     ''' A press and a release inside the control.
     ''' </summary>
     Sub Click(ByVal control As Control)
-        Raise(control, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-        Raise(control, "MouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Raise(control, "MouseDown", Inside)
+        Raise(control, "MouseUp", Inside)
     End Sub
 
     ''' <summary>
