@@ -289,11 +289,12 @@ Module WWDevCOM_h
             If Correct Then
                 Dim endcharloc As Int32
 
-                ' Find with Reverse selects the last occurrence of the clue's definition, so the
+                ' Find with Reverse finds the last occurrence of the clue's definition, which is selected so the
                 ' colour set next applies to that text. If nothing is found, Find returns -1 and
                 ' the colour applies at the caret. The selection is then collapsed so the text
                 ' stays coloured without a visible highlight.
                 endcharloc = MainFrm.txtDefinition.Find(AllDefs(CurrentDef), RichTextBoxFinds.Reverse)
+                If endcharloc <> -1 Then MainFrm.txtDefinition.Select(endcharloc, Len(AllDefs(CurrentDef)))
 
                 MainFrm.txtDefinition.SelectionColor = Color.Blue
                 MainFrm.txtDefinition.SelectionLength = 0

@@ -8,7 +8,7 @@ Public Class GuessTests
         Click(MainFrm.lblSearch)
         Assert.Equal("Correct!", OnUi(Function() MainFrm.lblUserResult.Text))
         Assert.Equal(Color.Blue, OnUi(Function()
-                                          MainFrm.txtDefinition.Find(AllDefs(CurrentDef), RichTextBoxFinds.Reverse)
+                                          MainFrm.txtDefinition.Select(MainFrm.txtDefinition.Text.LastIndexOf(AllDefs(CurrentDef), StringComparison.OrdinalIgnoreCase), Len(AllDefs(CurrentDef)))
                                           Return MainFrm.txtDefinition.SelectionColor
                                       End Function))
         WaitForTimer()
