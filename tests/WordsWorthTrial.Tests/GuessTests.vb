@@ -7,10 +7,15 @@ Public Class GuessTests
         OnUi(Sub() MainFrm.txtUserWord.Text = WordToMatch)
         Click(MainFrm.lblSearch)
         Assert.Equal("Correct!", OnUi(Function() MainFrm.lblUserResult.Text))
-        Assert.Equal(Color.Blue, OnUi(Function()
-                                          MainFrm.txtDefinition.Select(MainFrm.txtDefinition.Text.LastIndexOf(AllDefs(CurrentDef), StringComparison.OrdinalIgnoreCase), Len(AllDefs(CurrentDef)))
-                                          Return MainFrm.txtDefinition.SelectionColor
-                                      End Function))
+        ' The clue's first and last characters: under Mono a selection across a wrapped line reads
+        ' as no colour.
+        Dim clue = OnUi(Function() MainFrm.txtDefinition.Text.LastIndexOf(AllDefs(CurrentDef), StringComparison.OrdinalIgnoreCase))
+        For Each at In {clue, clue + Len(AllDefs(CurrentDef)) - 1}
+            Assert.Equal(Color.Blue, OnUi(Function()
+                                              MainFrm.txtDefinition.Select(at, 1)
+                                              Return MainFrm.txtDefinition.SelectionColor
+                                          End Function))
+        Next
         WaitForTimer()
         Assert.False(OnUi(Function() MainFrm.lblUserResult.Visible))
     End Sub
