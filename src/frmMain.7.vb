@@ -292,8 +292,8 @@ Partial Public Class frmMain
                     lookFor = "cmuz"
             End Select
 
-            ' Both lists must have at least 5000 slots; this clear and the 5000 caps below depend
-            ' on it.
+            ' Both lists must have at least 5000 slots; this clear depends on it. The 1000 caps
+            ' below keep every listed word within the three-digit draw, 0 to 999.
             Array.Clear(AllPerfect, 0, 5000)
             Array.Clear(AllNearPerfect, 0, 5000)
             TotalPerfect = 0
@@ -306,18 +306,20 @@ Partial Public Class frmMain
                 CheckLine = LineInput(3)
                 ResultLine = CheckLine
                 'if first entry matches WordToMatch, we have a match
-                If CheckLine.StartsWith(UCase$(WordToMatch)) AndAlso (CheckLine.StartsWith(UCase$(WordToMatch & "  ")) Or CheckLine.StartsWith(UCase$(WordToMatch & "("))) Then
+                ' A pronunciation without stress digit 1 after the double space has no ending to
+                ' rhyme on, so that line is passed over.
+                If CheckLine.StartsWith(UCase$(WordToMatch)) AndAlso (CheckLine.StartsWith(UCase$(WordToMatch & "  ")) Or CheckLine.StartsWith(UCase$(WordToMatch & "("))) AndAlso CheckLine.IndexOf("1", CheckLine.IndexOf("  ")) >= 0 Then
                     ' Copies the ending back from the last phoneme carrying stress digit 1. For
-                    ' example, "RHYME  R AY1 M" gives "AY1 M". The first loop stops when the next
-                    ' character is the "1", and the second takes the rest of that phoneme back to
-                    ' the space.
+                    ' example, "RHYME  R AY1 M" gives "AY1 M" and "TREE  T R IY1" gives "IY1". The
+                    ' first loop stops at the "1", and the second takes the rest of that phoneme
+                    ' back to the space.
                     WordSearch = CheckLine.Length - 1
                     tempArry2 = CheckLine.ToCharArray()
                     CheckLine = ""
-                    Do
+                    Do While (tempArry2(WordSearch) <> "1")
                         CheckLine = tempArry2(WordSearch) & CheckLine
                         WordSearch -= 1
-                    Loop While (tempArry2(WordSearch) <> "1")
+                    Loop
                     Do
                         CheckLine = tempArry2(WordSearch) & CheckLine
                         WordSearch -= 1
@@ -385,8 +387,8 @@ Partial Public Class frmMain
                                 ElseIf WordSearch >= 0 Then
                                     TempCheckString = ResultLine.Remove(WordSearch, ResultLine.Length - WordSearch)
                                 End If
-                                'If Result is <> to WordToMatch and less than 5000 are listed then add to rhyme list
-                                If Not Object.Equals(TempCheckString, UCase$(WordToMatch)) AndAlso TotalPerfect < 5000 Then
+                                'If Result is <> to WordToMatch and less than 1000 are listed then add to rhyme list
+                                If Not Object.Equals(TempCheckString, UCase$(WordToMatch)) AndAlso TotalPerfect < 1000 Then
                                     If TotalPerfect = 0 Then
                                         AllPerfect(TotalPerfect) = TempCheckString
                                         TotalPerfect += 1
@@ -471,7 +473,7 @@ Partial Public Class frmMain
                                         TempCheckString = CheckLine2.Remove(WordSearch, CheckLine2.Length - WordSearch)
                                     End If
 
-                                    If Not Object.Equals(TempCheckString, UCase$(WordToMatch)) AndAlso TotalNearPerfect < 5000 Then
+                                    If Not Object.Equals(TempCheckString, UCase$(WordToMatch)) AndAlso TotalNearPerfect < 1000 Then
                                         AlreadyListed = False
                                         ' A word already listed as a perfect rhyme is not added as
                                         ' a near rhyme. This check covers the whole perfect list,
@@ -503,6 +505,7 @@ Partial Public Class frmMain
 
                 ' The first result of a new search is drawn the same way as later ones in
                 ' lblRhyme_MouseUp.
+                Dim RhymesFound As Boolean = TotalPerfect > 0 Or TotalNearPerfect > 0
                 If TotalPerfect > 0 Then
                     Do
                         'This chooses a random perfect rhyme
@@ -565,8 +568,8 @@ Partial Public Class frmMain
                     TimerIsOn = True
                     Timer1.Start()
                 End If
-                ' Tested after the first pick has already been taken off the counts.
-                If TotalPerfect > 0 Or TotalNearPerfect > 0 Then
+                ' Tested on the counts from before the first pick, so a single rhyme is shown too.
+                If RhymesFound Then
                     HasBeenRhymed = True
                 Else
                     lblRhyme.Image = Nothing

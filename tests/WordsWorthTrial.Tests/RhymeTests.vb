@@ -7,25 +7,42 @@ Public Class RhymeTests
         Return shown
     End Function
 
+    ''' <summary>
+    ''' The first rhyme shown for a word, after a new word has cleared the last search.
+    ''' </summary>
+    Private Function RhymeOf(ByVal word As String) As String
+        Click(MainFrm.lblAnimal)
+        WordToMatch = word
+        Return Rhyme()
+    End Function
+
+    Private Function Rhymes(ByVal word As String, ByVal ending As String) As Boolean
+        Return IO.File.ReadLines(IO.Path.Combine(myPath, "W", "CMU")).Any(Function(line) line.StartsWith(UCase(word) & "  ") And line.EndsWith(ending))
+    End Function
+
     <Fact>
     Sub RhymeShowsAnotherRhymingWordOnEachClick()
         Start()
-        Click(MainFrm.lblAnimal)
-        WordToMatch = "cat"
-        Dim first = Rhyme(), second = Rhyme()
+        Dim first = RhymeOf("cat"), second = Rhyme()
         Assert.NotEqual(first, second)
-        For Each word In {first, second}
-            Assert.Contains(IO.File.ReadLines(IO.Path.Combine(myPath, "W", "CMU")), _
-                            Function(line) line.StartsWith(UCase(word) & "  ") And line.EndsWith(" AE1 T"))
-        Next
+        Assert.True(Rhymes(first, " AE1 T") And Rhymes(second, " AE1 T"))
     End Sub
 
     <Fact>
-    Sub AWordWithoutRhymesSaysSo()
+    Sub AWordWithoutRhymesSaysSoAndOneWithASingleRhymeShowsIt()
         Start()
-        Click(MainFrm.lblAnimal)
-        WordToMatch = "orange"
-        Assert.Equal("No Rhymes", Rhyme())
+        Assert.Equal("No Rhymes", RhymeOf("alphabet"))
+        Assert.Equal("Callander", RhymeOf("calendar"))
+    End Sub
+
+    ''' <summary>
+    ''' "TREE  T R IY1" ends on its stressed vowel, and "THE  DH AH0" carries no primary stress.
+    ''' </summary>
+    <Fact>
+    Sub AWordEndingOnItsStressOrWithAnUnstressedLineStillRhymes()
+        Start()
+        Assert.True(Rhymes(RhymeOf("tree"), " IY1"))
+        Assert.True(Rhymes(RhymeOf("the"), " AH1"))
     End Sub
 
 End Class
