@@ -468,7 +468,7 @@ Partial Public Class frmMain
                 Case 3
                     lblWordCount.Text = CStr(ListNatureC)
                 Case 5
-                    lblWordCount.Text = CStr(18)
+                    lblWordCount.Text = CStr(ListNatureD)
             End Select
         End If
     End Sub

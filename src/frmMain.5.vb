@@ -162,7 +162,7 @@ Partial Public Class frmMain
                 Case 1
                     lblWordCount.Text = ListLegalA
                 Case 2
-                    lblWordCount.Text = 209
+                    lblWordCount.Text = ListLegalB
                 Case 3
                     lblWordCount.Text = ListLegalC
                 Case 5
@@ -369,7 +369,7 @@ Partial Public Class frmMain
                 Case 2
                     lblWordCount.Text = ListMedicalB
                 Case 3
-                    lblWordCount.Text = 209
+                    lblWordCount.Text = ListMedicalC
                 Case 5
                     lblWordCount.Text = ListMedicalD
             End Select
