@@ -404,6 +404,7 @@ Module WWDevCOM_h
                 ' and the cursor are reset.
                 TimerIsOn = False
                 Cursor.Current = Cursors.Default
+                MyWWDev.Close()
                 Exit Sub
             End If
 
@@ -514,6 +515,7 @@ Module WWDevCOM_h
                     Next
                     If userword > "" Then
                         Dim thes As New Bitmap(IO.Path.GetFullPath(myPath & "\ButHot.bmp"))
+                        If MainFrm.lblThesaurus.Image IsNot Nothing Then MainFrm.lblThesaurus.Image.Dispose()
                         MainFrm.lblThesaurus.Image = thes
                         ' Drops the trailing ", ". For example, "Synonym, Similar, " becomes
                         ' "Synonym, Similar".

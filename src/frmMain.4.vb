@@ -34,12 +34,12 @@ Partial Public Class frmMain
             ButtonGG = System.Drawing.Graphics.FromImage(GrBut)
 
             ButtonGG.DrawImage(GrBut, 0, 0, GrBut.Width, GrBut.Height)
+            ButtonGG.Dispose()
             Button(M) = GrBut
 
         Next M
         ' Slot 9 holds ThumbRR.jpg, which is the thumb image shown at start-up.
         lblThumb.Image = Button(9)
-        ButtonGG.Dispose()
         txtUserWord.SelectionLength = 0
 
 

@@ -435,6 +435,7 @@ Partial Public Class frmMain
         ' The full-height centre line is drawn in black first, which erases any earlier highlight
         ' before the new segment is drawn.
         Tgraphic.DrawLine(myPen, CInt(WhichScroll.Width / 2), 0, CInt(WhichScroll.Width / 2), WhichScroll.Height)
+        myPen.Dispose()
         If TurnOn Then
             myPen = New Pen(Color.Lime, 2)
             IsScrollLineOn = True
