@@ -16,8 +16,11 @@ Public Class RhymeTests
         Return Rhyme()
     End Function
 
+    ''' <summary>
+    ''' Whether one of the word's pronunciations, its own or a numbered one, ends with ending.
+    ''' </summary>
     Private Function Rhymes(ByVal word As String, ByVal ending As String) As Boolean
-        Return IO.File.ReadLines(IO.Path.Combine(myPath, "W", "CMU")).Any(Function(line) line.StartsWith(UCase(word) & "  ") And line.EndsWith(ending))
+        Return IO.File.ReadLines(IO.Path.Combine(myPath, "W", "CMU")).Any(Function(line) (line.StartsWith(UCase(word) & "  ") Or line.StartsWith(UCase(word) & "(")) And line.EndsWith(ending))
     End Function
 
     <Fact>
