@@ -52,10 +52,10 @@ Partial Public Class frmMain
 
         Select Case HintType
             Case 1
-                lblDisplayFirstLetter.Top = ListReligionC
+                lblDisplayFirstLetter.Top = 179
                 lblDisplayFirstLetter.Show()
             Case 2
-                lblDisplayNumOfLetters.Top = ListReligionC
+                lblDisplayNumOfLetters.Top = 179
                 lblDisplayNumOfLetters.Show()
             Case 3
                 lblDisplayFirstLetter.Top = 169

@@ -88,7 +88,7 @@ Partial Public Class frmMain
         Me.txtUserWord.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtUserWord.Location = New System.Drawing.Point(531, 180)
         Me.txtUserWord.Name = "txtUserWord"
-        Me.txtUserWord.Size = New System.Drawing.Size(214, Misc)
+        Me.txtUserWord.Size = New System.Drawing.Size(214, 19)
         Me.txtUserWord.TabIndex = 1
         Me.txtUserWord.Text = "Type your try word here."
         Me.txtUserWord.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
@@ -125,7 +125,7 @@ Partial Public Class frmMain
         Me.lblClose.Location = New System.Drawing.Point(143, 529)
         Me.lblClose.Name = "lblClose"
         Me.lblClose.Size = New System.Drawing.Size(100, 36)
-        Me.lblClose.TabIndex = Animal
+        Me.lblClose.TabIndex = 14
         Me.lblClose.Text = "Close"
         Me.lblClose.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -139,7 +139,7 @@ Partial Public Class frmMain
         Me.pnlDefinition.Location = New System.Drawing.Point(44, 240)
         Me.pnlDefinition.Name = "pnlDefinition"
         Me.pnlDefinition.Size = New System.Drawing.Size(324, 271)
-        Me.pnlDefinition.TabIndex = Nature
+        Me.pnlDefinition.TabIndex = 15
         '
         'txtDefinition
         '
@@ -175,7 +175,7 @@ Partial Public Class frmMain
         Me.lblHelp.Location = New System.Drawing.Point(38, 529)
         Me.lblHelp.Name = "lblHelp"
         Me.lblHelp.Size = New System.Drawing.Size(100, 36)
-        Me.lblHelp.TabIndex = Misc
+        Me.lblHelp.TabIndex = 19
         Me.lblHelp.Text = "Help"
         Me.lblHelp.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -187,7 +187,7 @@ Partial Public Class frmMain
         Me.lblAbout.Location = New System.Drawing.Point(248, 529)
         Me.lblAbout.Name = "lblAbout"
         Me.lblAbout.Size = New System.Drawing.Size(100, 36)
-        Me.lblAbout.TabIndex = Music
+        Me.lblAbout.TabIndex = 20
         Me.lblAbout.Text = "About"
         Me.lblAbout.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -199,7 +199,7 @@ Partial Public Class frmMain
         Me.lblLookup.Location = New System.Drawing.Point(655, 228)
         Me.lblLookup.Name = "lblLookup"
         Me.lblLookup.Size = New System.Drawing.Size(111, 36)
-        Me.lblLookup.TabIndex = ListAnimalD
+        Me.lblLookup.TabIndex = 21
         Me.lblLookup.Text = "Look Up"
         Me.lblLookup.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -211,7 +211,7 @@ Partial Public Class frmMain
         Me.lblHint.Location = New System.Drawing.Point(306, 161)
         Me.lblHint.Name = "lblHint"
         Me.lblHint.Size = New System.Drawing.Size(156, 26)
-        Me.lblHint.TabIndex = SIF_ALL
+        Me.lblHint.TabIndex = 23
         Me.lblHint.Text = "Hint"
         Me.lblHint.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -222,7 +222,7 @@ Partial Public Class frmMain
         Me.pnlScroll.Location = New System.Drawing.Point(373, 240)
         Me.pnlScroll.Name = "pnlScroll"
         Me.pnlScroll.Size = New System.Drawing.Size(22, 271)
-        Me.pnlScroll.TabIndex = ListLegalD
+        Me.pnlScroll.TabIndex = 27
         '
         'lblThumb
         '
@@ -237,7 +237,7 @@ Partial Public Class frmMain
         Me.lblThumbTop.Image = CType(resources.GetObject("lblThumbTop.Image"), System.Drawing.Image)
         Me.lblThumbTop.Location = New System.Drawing.Point(367, 207)
         Me.lblThumbTop.Name = "lblThumbTop"
-        Me.lblThumbTop.Size = New System.Drawing.Size(36, ListReligionD)
+        Me.lblThumbTop.Size = New System.Drawing.Size(36, 33)
         Me.lblThumbTop.TabIndex = 28
         '
         'lblThumbBot
@@ -448,7 +448,7 @@ Partial Public Class frmMain
         Me.lblNouns.Location = New System.Drawing.Point(423, 356)
         Me.lblNouns.Name = "lblNouns"
         Me.lblNouns.Size = New System.Drawing.Size(111, 36)
-        Me.lblNouns.TabIndex = ListReligionD
+        Me.lblNouns.TabIndex = 33
         Me.lblNouns.Text = "Nouns"
         Me.lblNouns.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -505,7 +505,7 @@ Partial Public Class frmMain
         Me.lblMinimize.Image = CType(resources.GetObject("lblMinimize.Image"), System.Drawing.Image)
         Me.lblMinimize.Location = New System.Drawing.Point(372, 557)
         Me.lblMinimize.Name = "lblMinimize"
-        Me.lblMinimize.Size = New System.Drawing.Size(ListPlacesD, 43)
+        Me.lblMinimize.Size = New System.Drawing.Size(25, 43)
         Me.lblMinimize.TabIndex = 52
         '
         'pnlAbout
@@ -538,7 +538,7 @@ Partial Public Class frmMain
         Me.lblCloseAbout.Location = New System.Drawing.Point(341, 284)
         Me.lblCloseAbout.Name = "lblCloseAbout"
         Me.lblCloseAbout.Size = New System.Drawing.Size(83, 32)
-        Me.lblCloseAbout.TabIndex = Nature
+        Me.lblCloseAbout.TabIndex = 15
         Me.lblCloseAbout.Text = "Close"
         Me.lblCloseAbout.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
@@ -550,7 +550,7 @@ Partial Public Class frmMain
         Me.Label8.Location = New System.Drawing.Point(50, 212)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(358, 34)
-        Me.Label8.TabIndex = Animal
+        Me.Label8.TabIndex = 14
         Me.Label8.Text = "WordsWorth comes in 3 different versions - for the Young, for Adults, and Delux" & _
         "e. Starting at only $9.95."
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -563,7 +563,7 @@ Partial Public Class frmMain
         Me.lblVersion_Date.Location = New System.Drawing.Point(44, 156)
         Me.lblVersion_Date.Name = "lblVersion_Date"
         Me.lblVersion_Date.Size = New System.Drawing.Size(368, 16)
-        Me.lblVersion_Date.TabIndex = Military
+        Me.lblVersion_Date.TabIndex = 12
         Me.lblVersion_Date.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblOwner
@@ -572,10 +572,10 @@ Partial Public Class frmMain
         Me.lblOwner.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblOwner.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblOwner.ForeColor = System.Drawing.Color.Ivory
-        Me.lblOwner.Location = New System.Drawing.Point(141, ListMilitaryD)
+        Me.lblOwner.Location = New System.Drawing.Point(141, 60)
         Me.lblOwner.Name = "lblOwner"
         Me.lblOwner.Size = New System.Drawing.Size(275, 24)
-        Me.lblOwner.TabIndex = Religion
+        Me.lblOwner.TabIndex = 11
         Me.lblOwner.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblCompany
@@ -613,7 +613,7 @@ Partial Public Class frmMain
         Me.LinkLabel1.LinkColor = System.Drawing.Color.Gold
         Me.LinkLabel1.Location = New System.Drawing.Point(117, 188)
         Me.LinkLabel1.Name = "LinkLabel1"
-        Me.LinkLabel1.Size = New System.Drawing.Size(215, ListPlacesD)
+        Me.LinkLabel1.Size = New System.Drawing.Size(215, 25)
         Me.LinkLabel1.TabIndex = 7
         Me.LinkLabel1.TabStop = True
         Me.LinkLabel1.Text = "www.Telvaren.com"
@@ -628,7 +628,7 @@ Partial Public Class frmMain
         Me.Label6.ForeColor = System.Drawing.Color.Ivory
         Me.Label6.Location = New System.Drawing.Point(73, 92)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(65, Science)
+        Me.Label6.Size = New System.Drawing.Size(65, 17)
         Me.Label6.TabIndex = 5
         Me.Label6.Text = "Company:"
         '
@@ -638,9 +638,9 @@ Partial Public Class frmMain
         Me.Label5.BackColor = System.Drawing.Color.Transparent
         Me.Label5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.Color.Ivory
-        Me.Label5.Location = New System.Drawing.Point(49, ListMedicalD)
+        Me.Label5.Location = New System.Drawing.Point(49, 63)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(91, Science)
+        Me.Label5.Size = New System.Drawing.Size(91, 17)
         Me.Label5.TabIndex = 4
         Me.Label5.Text = "Registered To:"
         '
@@ -650,7 +650,7 @@ Partial Public Class frmMain
         Me.Label4.BackColor = System.Drawing.Color.Transparent
         Me.Label4.Font = New System.Drawing.Font("Arial Rounded MT Bold", 20.25!, System.Drawing.FontStyle.Italic Or System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.Color.Ivory
-        Me.Label4.Location = New System.Drawing.Point(102, Animal)
+        Me.Label4.Location = New System.Drawing.Point(102, 14)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(247, 35)
         Me.Label4.TabIndex = 3
@@ -680,7 +680,7 @@ Partial Public Class frmMain
         Me.Label7.Location = New System.Drawing.Point(40, 180)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(376, 76)
-        Me.Label7.TabIndex = Emotion
+        Me.Label7.TabIndex = 13
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.Label7.UseMnemonic = False
         '
@@ -691,7 +691,7 @@ Partial Public Class frmMain
         Me.lblLeterHint.ForeColor = System.Drawing.Color.Ivory
         Me.lblLeterHint.Location = New System.Drawing.Point(471, 156)
         Me.lblLeterHint.Name = "lblLeterHint"
-        Me.lblLeterHint.Size = New System.Drawing.Size(36, ListReligionD)
+        Me.lblLeterHint.Size = New System.Drawing.Size(36, 33)
         Me.lblLeterHint.TabIndex = 141
         Me.lblLeterHint.Text = "#"
         Me.lblLeterHint.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -703,7 +703,7 @@ Partial Public Class frmMain
         Me.lblFirstLetter.ForeColor = System.Drawing.Color.Ivory
         Me.lblFirstLetter.Location = New System.Drawing.Point(471, 191)
         Me.lblFirstLetter.Name = "lblFirstLetter"
-        Me.lblFirstLetter.Size = New System.Drawing.Size(36, ListReligionD)
+        Me.lblFirstLetter.Size = New System.Drawing.Size(36, 33)
         Me.lblFirstLetter.TabIndex = 142
         Me.lblFirstLetter.Text = "F"
         Me.lblFirstLetter.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -715,7 +715,7 @@ Partial Public Class frmMain
         Me.lblDisplayNumOfLetters.ForeColor = System.Drawing.Color.Ivory
         Me.lblDisplayNumOfLetters.Location = New System.Drawing.Point(72, 168)
         Me.lblDisplayNumOfLetters.Name = "lblDisplayNumOfLetters"
-        Me.lblDisplayNumOfLetters.Size = New System.Drawing.Size(168, Music)
+        Me.lblDisplayNumOfLetters.Size = New System.Drawing.Size(168, 20)
         Me.lblDisplayNumOfLetters.TabIndex = 143
         Me.lblDisplayNumOfLetters.Visible = False
         '
@@ -724,9 +724,9 @@ Partial Public Class frmMain
         Me.lblDisplayFirstLetter.BackColor = System.Drawing.Color.Transparent
         Me.lblDisplayFirstLetter.Font = New System.Drawing.Font("Verdana", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblDisplayFirstLetter.ForeColor = System.Drawing.Color.Ivory
-        Me.lblDisplayFirstLetter.Location = New System.Drawing.Point(ListCrapD, 187)
+        Me.lblDisplayFirstLetter.Location = New System.Drawing.Point(80, 187)
         Me.lblDisplayFirstLetter.Name = "lblDisplayFirstLetter"
-        Me.lblDisplayFirstLetter.Size = New System.Drawing.Size(161, Music)
+        Me.lblDisplayFirstLetter.Size = New System.Drawing.Size(161, 20)
         Me.lblDisplayFirstLetter.TabIndex = 144
         Me.lblDisplayFirstLetter.Visible = False
         '
@@ -738,7 +738,7 @@ Partial Public Class frmMain
         Me.lblRelation.Location = New System.Drawing.Point(34, 156)
         Me.lblRelation.Name = "lblRelation"
         Me.lblRelation.Size = New System.Drawing.Size(217, 67)
-        Me.lblRelation.TabIndex = ListScienceD
+        Me.lblRelation.TabIndex = 146
         Me.lblRelation.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.lblRelation.UseMnemonic = False
         Me.lblRelation.Visible = False
@@ -750,7 +750,7 @@ Partial Public Class frmMain
         Me.lblThesaurus.ForeColor = System.Drawing.Color.Ivory
         Me.lblThesaurus.Location = New System.Drawing.Point(263, 156)
         Me.lblThesaurus.Name = "lblThesaurus"
-        Me.lblThesaurus.Size = New System.Drawing.Size(36, ListReligionD)
+        Me.lblThesaurus.Size = New System.Drawing.Size(36, 33)
         Me.lblThesaurus.TabIndex = 147
         Me.lblThesaurus.Text = "T"
         Me.lblThesaurus.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -762,7 +762,7 @@ Partial Public Class frmMain
         Me.lblRhyme.ForeColor = System.Drawing.Color.Ivory
         Me.lblRhyme.Location = New System.Drawing.Point(263, 191)
         Me.lblRhyme.Name = "lblRhyme"
-        Me.lblRhyme.Size = New System.Drawing.Size(36, ListReligionD)
+        Me.lblRhyme.Size = New System.Drawing.Size(36, 33)
         Me.lblRhyme.TabIndex = 148
         Me.lblRhyme.Text = "R"
         Me.lblRhyme.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -784,7 +784,7 @@ Partial Public Class frmMain
         Me.lblNumDef1.BackColor = System.Drawing.Color.Transparent
         Me.lblNumDef1.Font = New System.Drawing.Font("Verdana", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblNumDef1.ForeColor = System.Drawing.Color.Ivory
-        Me.lblNumDef1.Location = New System.Drawing.Point(ListNamesC, 198)
+        Me.lblNumDef1.Location = New System.Drawing.Point(303, 198)
         Me.lblNumDef1.Name = "lblNumDef1"
         Me.lblNumDef1.Size = New System.Drawing.Size(26, 26)
         Me.lblNumDef1.TabIndex = 152
@@ -834,7 +834,7 @@ Partial Public Class frmMain
         Me.lblWordCount.ForeColor = System.Drawing.Color.Gold
         Me.lblWordCount.Location = New System.Drawing.Point(365, 193)
         Me.lblWordCount.Name = "lblWordCount"
-        Me.lblWordCount.Size = New System.Drawing.Size(39, Emotion)
+        Me.lblWordCount.Size = New System.Drawing.Size(39, 13)
         Me.lblWordCount.TabIndex = 156
         Me.lblWordCount.TextAlign = System.Drawing.ContentAlignment.TopCenter
         Me.lblWordCount.UseMnemonic = False
