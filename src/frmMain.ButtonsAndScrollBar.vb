@@ -242,10 +242,10 @@ Partial Public Class frmMain
             Case 4
                 PostMessageA(txtDefinition.Handle, WM_VSCROLL, 3, 0)
             Case 5
-                ' While Flash is below Nature the message alternates between lime and orange-red
-                ' on every tick. When Flash reaches Emotion it is set back to Nature, which stops
-                ' the alternating and leaves the text yellow until Flash reaches 30.
-                If Flash < Nature Then
+                ' While Flash is below 15 the message alternates between lime and orange-red on
+                ' every tick. When Flash reaches 13 it is moved on to 15, which stops the
+                ' alternating and leaves the text yellow until Flash reaches 30.
+                If Flash < 15 Then
                     If lblUserResult.ForeColor.Equals(Color.Lime) Then
                         lblUserResult.ForeColor = Color.OrangeRed
                     Else
@@ -253,8 +253,8 @@ Partial Public Class frmMain
                     End If
                 End If
                 Flash += 1
-                If Flash = Emotion Then
-                    Flash = Nature
+                If Flash = 13 Then
+                    Flash = 15
                     lblUserResult.ForeColor = Color.Yellow
                 End If
                 If Flash = 30 Then
@@ -275,7 +275,7 @@ Partial Public Class frmMain
 
             Case 6
                 Flash += 1
-                If Flash = Nature Then
+                If Flash = 15 Then
                     Timer1.Stop()
                     Flash = 0
                     lblUserResult.Text = ""
@@ -511,26 +511,25 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub lblMinimize_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMinimize.MouseDown
-        ' Military, Religion and Medical index the pressed, hover and idle images of the minimize
-        ' button.
-        lblMinimize.Image = Button(Military)
+        ' Slots 12, 11 and 10 hold the pressed, hover and idle images of the minimize button.
+        lblMinimize.Image = Button(12)
     End Sub
 
     Private Sub lblMinimize_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblMinimize.MouseEnter
-        lblMinimize.Image = Button(Religion)
+        lblMinimize.Image = Button(11)
     End Sub
 
     Private Sub lblMinimize_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblMinimize.MouseLeave
-        lblMinimize.Image = Button(Medical)
+        lblMinimize.Image = Button(10)
     End Sub
 
     Private Sub lblMinimize_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMinimize.MouseUp
 
         If e.X > 0 And e.Y > 0 And e.X < lblMinimize.Width And e.Y < lblMinimize.Height Then
-            lblMinimize.Image = Button(Medical)
+            lblMinimize.Image = Button(10)
             Me.WindowState = FormWindowState.Minimized
         Else
-            lblMinimize.Image = Button(Medical)
+            lblMinimize.Image = Button(10)
         End If
     End Sub
 

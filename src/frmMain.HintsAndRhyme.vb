@@ -215,7 +215,7 @@ Partial Public Class frmMain
         Dim X As Integer
         Dim AlternateImage As Boolean
         ' Holds up to 11 stressed endings, one per matching pronunciation line.
-        Dim EmotionArray(Religion - 1) As String
+        Dim EmotionArray(10) As String
         Dim EmotionArrayCount As Integer
         Dim index, WordSearch As Integer
         Dim WordPosition As Integer
@@ -357,7 +357,7 @@ Partial Public Class frmMain
                     If i >= 5000 Then
                         i = 0
                         If AlternateImage Then
-                            lblRhyme.Image = Button(Emotion)
+                            lblRhyme.Image = Button(13)
                             AlternateImage = False
                         Else
                             lblRhyme.Image = Nothing

@@ -5,9 +5,9 @@ Partial Public Class frmMain
     
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim GrBut As System.Drawing.Bitmap
-        ' Image slots run from 0 to Animal - 1, and the loop below fills 0 to Emotion. A new image
-        ' needs a slot below Animal and a loop bound that reaches it.
-        Dim ButtonArray(Animal - 1) As String
+        ' Image slots run from 0 to 13, and the loop below fills them all. A new image needs a
+        ' slot in both arrays and a loop bound that reaches it.
+        Dim ButtonArray(13) As String
         Dim ButtonGG As System.Drawing.Graphics
         Dim M As Integer
         ' Seeds Rnd from the system timer, so RandomWord draws a different sequence of words on
@@ -25,11 +25,11 @@ Partial Public Class frmMain
         ButtonArray(7) = "\ThumbGR.jpg"
         ButtonArray(8) = "\ThumbRG.jpg"
         ButtonArray(9) = "\ThumbRR.jpg"
-        ButtonArray(Medical) = "\minNormal.jpg" '10
-        ButtonArray(Religion) = "\minAlive.jpg"
-        ButtonArray(Military) = "\minPushed.jpg"
-        ButtonArray(Emotion) = "\ButHot.bmp"
-        For M = 0 To Emotion
+        ButtonArray(10) = "\minNormal.jpg"
+        ButtonArray(11) = "\minAlive.jpg"
+        ButtonArray(12) = "\minPushed.jpg"
+        ButtonArray(13) = "\ButHot.bmp"
+        For M = 0 To 13
             GrBut = New System.Drawing.Bitmap(IO.Path.GetFullPath(myPath & ButtonArray(M)))
             ButtonGG = System.Drawing.Graphics.FromImage(GrBut)
 

@@ -43,10 +43,9 @@ Partial Public Class frmMain
 
     Dim Xpos, Ypos, PageXPos, PageYpos, Lscroll, Flash As Integer
     ''' <summary>
-    ''' Animal is 14, so this array holds 14 bitmaps, indexes 0 to 13; changing the Animal code
-    ''' resizes it.
+    ''' Holds the 14 images that form load reads, indexes 0 to 13.
     ''' </summary>
-    Dim Button(Animal - 1) As Bitmap
+    Dim Button(13) As Bitmap
     ''' <summary>
     ''' An upper bound of 5000 gives 5001 slots, indexes 0 to 5000; TotalPerfect tracks how many are
     ''' used.
