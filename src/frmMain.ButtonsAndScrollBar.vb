@@ -142,7 +142,7 @@ Partial Public Class frmMain
                 ' must be assigned for the check to match.
                 If Object.Equals(lblThumb.Image, Button(9)) = False Then
                     lblThumbTop.Image = Button(2)
-                    WhichScroll = 1
+                    WhichScroll = ScrollLineUp
                     Timer1.Start()
                 End If
             End If
@@ -188,7 +188,7 @@ Partial Public Class frmMain
                 If Object.Equals(lblThumb.Image, Button(9)) = False Then
                     lblThumbBot.Image = Button(5)
                     If TimerIsOn = False Then
-                        WhichScroll = 2
+                        WhichScroll = ScrollLineDown
                         Timer1.Start()
                     End If
                 End If
@@ -229,19 +229,19 @@ Partial Public Class frmMain
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        ' WhichScroll picks the job of each tick. Cases 1 to 4 post WM_VSCROLL with SB_LINEUP (0),
-        ' SB_LINEDOWN (1), SB_PAGEUP (2) and SB_PAGEDOWN (3), so the box keeps scrolling for as
-        ' long as the arrow or track is held. Cases 5 to 7 time the result message.
+        ' WhichScroll picks the job of each tick. The four scroll cases post WM_VSCROLL with the
+        ' matching SB_ code, so the box keeps scrolling for as long as the arrow or track is held.
+        ' The other three time the result message.
         Select Case WhichScroll
-            Case 1
-                PostMessageA(txtDefinition.Handle, WM_VSCROLL, 0, 0)
-            Case 2
-                PostMessageA(txtDefinition.Handle, WM_VSCROLL, 1, 0)
-            Case 3
-                PostMessageA(txtDefinition.Handle, WM_VSCROLL, 2, 0)
-            Case 4
-                PostMessageA(txtDefinition.Handle, WM_VSCROLL, 3, 0)
-            Case 5
+            Case ScrollLineUp
+                PostMessageA(txtDefinition.Handle, WM_VSCROLL, SB_LINEUP, 0)
+            Case ScrollLineDown
+                PostMessageA(txtDefinition.Handle, WM_VSCROLL, SB_LINEDOWN, 0)
+            Case ScrollPageUp
+                PostMessageA(txtDefinition.Handle, WM_VSCROLL, SB_PAGEUP, 0)
+            Case ScrollPageDown
+                PostMessageA(txtDefinition.Handle, WM_VSCROLL, SB_PAGEDOWN, 0)
+            Case FlashLight
                 ' While Flash is below 15 the message alternates between lime and orange-red on
                 ' every tick. When Flash reaches 13 it is moved on to 15, which stops the
                 ' alternating and leaves the text yellow until Flash reaches 30.
@@ -273,7 +273,7 @@ Partial Public Class frmMain
                     Cursor.Current = Cursors.Default
                 End If
 
-            Case 6
+            Case TryAgain
                 Flash += 1
                 If Flash = 15 Then
                     Timer1.Stop()
@@ -285,9 +285,9 @@ Partial Public Class frmMain
                     TimerIsOn = False
                     Cursor.Current = Cursors.Default
                 End If
-            ' Case 7 never stops the timer by itself. It only toggles the message every 30 ticks
-            ' while TimerIsOn stays True.
-            Case 7
+            ' WordSearch never stops the timer by itself. It only toggles the message every 30
+            ' ticks while TimerIsOn stays True.
+            Case WordSearch
                 Flash += 1
                 If Flash = 30 Then
                     Flash = 0
@@ -360,7 +360,7 @@ Partial Public Class frmMain
                 Scroll.nPos = Ratio * lblThumb.Top
 
                 ' Now reposition the textbox
-                PostMessageA(txtDefinition.Handle, WM_VSCROLL, 4 + 65536 * Scroll.nPos, 0)
+                PostMessageA(txtDefinition.Handle, WM_VSCROLL, SB_THUMBPOSITION + 65536 * Scroll.nPos, 0)
             Finally
             End Try
         End If
@@ -373,10 +373,10 @@ Partial Public Class frmMain
         ' A press above the thumb pages up and a press below pages down. The timer keeps repeating
         ' until MouseUp stops it.
         If e.Y < lblThumb.Top Then
-            WhichScroll = 3
+            WhichScroll = ScrollPageUp
             Timer1.Start()
         Else
-            WhichScroll = 4
+            WhichScroll = ScrollPageDown
             Timer1.Start()
         End If
     End Sub

@@ -55,7 +55,7 @@ Partial Public Class frmMain
                 lblFood.ForeColor = System.Drawing.Color.Cyan
                 ' WhichList must be set before RandomWord, which runs right after it to pick the
                 ' new word.
-                WhichList = 18
+                WhichList = Food
                 'process words
                 RandomWord()
             Else
@@ -138,7 +138,7 @@ Partial Public Class frmMain
             If eventArgs.X > 0 And eventArgs.Y > 0 And eventArgs.X < lblThings.Width And eventArgs.Y < lblThings.Height Then
                 'hover
                 lblThings.ForeColor = System.Drawing.Color.Cyan
-                WhichList = 8
+                WhichList = Things
                 'process words
                 RandomWord()
             Else
@@ -179,7 +179,7 @@ Partial Public Class frmMain
             If eventArgs.X > 0 And eventArgs.Y > 0 And eventArgs.X < lblLegal.Width And eventArgs.Y < lblLegal.Height Then
                 'hover
                 lblLegal.ForeColor = System.Drawing.Color.Cyan
-                WhichList = 16
+                WhichList = Legal
                 'process words
                 RandomWord()
             Else
@@ -343,7 +343,7 @@ Partial Public Class frmMain
             If eventArgs.X > 0 And eventArgs.Y > 0 And eventArgs.X < lblPlaces.Width And eventArgs.Y < lblPlaces.Height Then
                 'hover
                 lblPlaces.ForeColor = System.Drawing.Color.Cyan
-                WhichList = 7
+                WhichList = Places
                 'process words
                 RandomWord()
             Else
@@ -425,7 +425,7 @@ Partial Public Class frmMain
             If eventArgs.X > 0 And eventArgs.Y > 0 And eventArgs.X < lblPeople.Width And eventArgs.Y < lblPeople.Height Then
                 'hover
                 lblPeople.ForeColor = System.Drawing.Color.Cyan
-                WhichList = 5
+                WhichList = People
                 'process words
                 RandomWord()
             Else
@@ -549,9 +549,9 @@ Partial Public Class frmMain
                     ' Only the correct branch sets the 50 ms interval. The wrong-guess branch
                     ' starts Timer1 with whatever interval it already has.
                     Timer1.Interval = 50
-                    ' 5 marks the correct-guess scroll and 6 below marks the wrong-guess one. The
-                    ' value is set before Timer1.Start.
-                    WhichScroll = 5 'fancy definition
+                    ' FlashLight marks the correct-guess scroll and TryAgain below marks the
+                    ' wrong-guess one. The value is set before Timer1.Start.
+                    WhichScroll = FlashLight 'fancy definition
                     TimerIsOn = True
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     Timer1.Start()
@@ -565,7 +565,7 @@ Partial Public Class frmMain
                     ' Definition is passed the target word, not the guess, so the player sees the
                     ' meaning of the word they missed.
                     Call Definition(WordToMatch, True)
-                    WhichScroll = 6 'fancy definition
+                    WhichScroll = TryAgain 'fancy definition
                     TimerIsOn = True
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     Timer1.Start()

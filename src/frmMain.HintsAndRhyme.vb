@@ -162,7 +162,7 @@ Partial Public Class frmMain
 
                             ' The result stays up while Timer1 runs. TimerIsOn keeps the label
                             ' handlers here from acting until it is cleared.
-                            WhichScroll = 6
+                            WhichScroll = TryAgain
                             TimerIsOn = True
                             Timer1.Start()
 
@@ -194,7 +194,7 @@ Partial Public Class frmMain
                                 lblUserResult.Show()
                             End If
 
-                            WhichScroll = 6
+                            WhichScroll = TryAgain
                             TimerIsOn = True
                             Timer1.Start()
                         End If
@@ -533,7 +533,7 @@ Partial Public Class frmMain
                         lblUserResult.Show()
                     End If
 
-                    WhichScroll = 6
+                    WhichScroll = TryAgain
                     TimerIsOn = True
                     Timer1.Start()
 
@@ -564,7 +564,7 @@ Partial Public Class frmMain
                         lblUserResult.Show()
                     End If
 
-                    WhichScroll = 6
+                    WhichScroll = TryAgain
                     TimerIsOn = True
                     Timer1.Start()
                 End If
@@ -579,7 +579,7 @@ Partial Public Class frmMain
                     If Not lblUserResult.Visible Then
                         lblUserResult.Show()
                     End If
-                    WhichScroll = 6
+                    WhichScroll = TryAgain
                     TimerIsOn = True
                     Timer1.Start()
                 End If
@@ -591,7 +591,7 @@ Partial Public Class frmMain
                 If Not lblUserResult.Visible Then
                     lblUserResult.Show()
                 End If
-                WhichScroll = 6
+                WhichScroll = TryAgain
                 TimerIsOn = True
                 Timer1.Start()
             End If

@@ -79,7 +79,7 @@ Partial Public Class frmMain
                     lblHelp.ForeColor = System.Drawing.Color.Ivory
                     HelpIsOn = False
                 End If
-                If WhichList = 0 Then
+                If WhichList = Random Then
                     Do
                         ' Draws a random list number from two random digits. A leading "0" is
                         ' dropped, so the result runs from 0 to 99. The loop keeps only 1 to 20,
@@ -95,70 +95,50 @@ Partial Public Class frmMain
                     WhichList = Val(RanNum)
                 End If
 
-                ' Case order does not matter here, since 20 before 19 still matches by value.
-                ' Every number a label handler assigns to WhichList must have a case here.
+                ' Case order does not matter here, since each case matches by value. Every code a
+                ' label handler assigns to WhichList must have a case here.
                 Select Case WhichList
-                    Case 1
-                        'Adverbs
+                    Case Adverbs
                         RandomList = "\W\Adverbs"
-                    Case 2
-                        'Verbs
+                    Case Verbs
                         RandomList = "\W\Verbs"
-                    Case 3
-                        'Adjectives
+                    Case Adjectives
                         RandomList = "\W\Adjectives"
-                    Case 4
-                        'Nouns
+                    Case Nouns
                         RandomList = "\W\Nouns"
-                    Case 5
-                        'people
+                    Case People
                         RandomList = "\W\People"
-                    Case 6
-                        'people
+                    Case Names
                         RandomList = "\W\Names"
-                    Case 7
-                        'places
+                    Case Places
                         RandomList = "\W\Places"
-                    Case 8
-                        'Thing
+                    Case Things
                         RandomList = "\W\Things"
-                    Case 9
-                        'HArdware
+                    Case Hardware
                         RandomList = "\W\Hardware"
-                    Case 10
-                        'Medical
+                    Case Medical
                         RandomList = "\W\Medical"
-                    Case 11
-                        'Religion
+                    Case Religion
                         RandomList = "\W\Religion"
-                    Case 12
-                        'Military
+                    Case Military
                         RandomList = "\W\Military"
-                    Case 13
-                        'Emotions
+                    Case Emotion
                         RandomList = "\W\Emotion"
-                    Case 14
-                        'Animals
+                    Case Animal
                         RandomList = "\W\Animal"
 
-                    Case 15
-                        'Nature
+                    Case Nature
                         RandomList = "\W\Nature"
 
-                    Case 16
-                        'Legal
+                    Case Legal
                         RandomList = "\W\Legal"
-                    Case 17
-                        'Science
+                    Case Science
                         RandomList = "\W\Science"
-                    Case 18
-                        'Food
+                    Case Food
                         RandomList = "\W\Food"
-                    Case 20
-                        'Music
+                    Case Music
                         RandomList = "\W\Music"
-                    Case 19
-                        'Miscellaneous
+                    Case Misc
                         RandomList = "\W\Misc"
                 End Select
 
@@ -223,9 +203,9 @@ Partial Public Class frmMain
                         ' The interval is set only on the correct path. After a wrong answer the
                         ' timer keeps whatever interval it already had.
                         Timer1.Interval = 50
-                        ' Set before Timer1.Start so the first tick sees it. 5 follows a correct
-                        ' answer and 6 a wrong one.
-                        WhichScroll = 5
+                        ' Set before Timer1.Start so the first tick sees it. FlashLight follows a
+                        ' correct answer and TryAgain a wrong one.
+                        WhichScroll = FlashLight
                         TimerIsOn = True
                         Cursor.Current = Cursors.WaitCursor
                         Timer1.Start()
@@ -238,7 +218,7 @@ Partial Public Class frmMain
                         lblUserResult.Show()
                         TimerIsOn = True
                         Definition(WordToMatch, True)
-                        WhichScroll = 6
+                        WhichScroll = TryAgain
                         TimerIsOn = True
                         Cursor.Current = Cursors.WaitCursor
                         Timer1.Start()
@@ -299,9 +279,9 @@ Partial Public Class frmMain
                     ' Cyan rather than Ivory, because the pointer is still over the label after a
                     ' valid release.
                     lblHardware.ForeColor = System.Drawing.Color.Cyan
-                    ' This literal must match the Hardware case in RandomWord's Select Case. The
-                    ' same holds for the numbers set in the other label handlers.
-                    WhichList = 9
+                    ' This code must have a case in RandomWord's Select Case. The same holds for
+                    ' the codes set in the other label handlers.
+                    WhichList = Hardware
                     RandomWord()
                 Else
                     lblHardware.ForeColor = System.Drawing.Color.Ivory
@@ -348,7 +328,7 @@ Partial Public Class frmMain
             If TimerIsOn = False Then
                 If e.X > 0 And e.Y > 0 And e.X < lblAdverbs.Width And e.Y < lblAdverbs.Height Then
                     lblAdverbs.ForeColor = System.Drawing.Color.Cyan
-                    WhichList = 1
+                    WhichList = Adverbs
                     RandomWord()
                 Else
                     lblAdverbs.ForeColor = System.Drawing.Color.Ivory
@@ -393,7 +373,7 @@ Partial Public Class frmMain
             If TimerIsOn = False Then
                 If e.X > 0 And e.Y > 0 And e.X < lblNouns.Width And e.Y < lblNouns.Height Then
                     lblNouns.ForeColor = System.Drawing.Color.Cyan
-                    WhichList = 4
+                    WhichList = Nouns
                     RandomWord()
                 Else
                     lblNouns.ForeColor = System.Drawing.Color.Ivory
@@ -529,7 +509,7 @@ Partial Public Class frmMain
             If TimerIsOn = False Then
                 If e.X > 0 And e.Y > 0 And e.X < lblNames.Width And e.Y < lblNames.Height Then
                     lblNames.ForeColor = System.Drawing.Color.Cyan
-                    WhichList = 6
+                    WhichList = Names
                     RandomWord()
                 Else
                     lblNames.ForeColor = System.Drawing.Color.Ivory
@@ -614,7 +594,7 @@ Partial Public Class frmMain
                 If e.X > 0 And e.Y > 0 And e.X < lblRandom.Width And e.Y < lblRandom.Height Then
                     lblRandom.ForeColor = System.Drawing.Color.Cyan
                     ' 0 tells RandomWord to pick the list at random.
-                    WhichList = 0
+                    WhichList = Random
                     RandomWord()
                 Else
                     lblRandom.ForeColor = System.Drawing.Color.Ivory
@@ -659,7 +639,7 @@ Partial Public Class frmMain
             If TimerIsOn = False Then
                 If e.X > 0 And e.Y > 0 And e.X < lblVerbs.Width And e.Y < lblVerbs.Height Then
                     lblVerbs.ForeColor = System.Drawing.Color.Cyan
-                    WhichList = 2
+                    WhichList = Verbs
                     RandomWord()
                 Else
                     lblVerbs.ForeColor = System.Drawing.Color.Ivory
@@ -704,7 +684,7 @@ Partial Public Class frmMain
             If TimerIsOn = False Then
                 If e.X > 0 And e.Y > 0 And e.X < lblAdjectives.Width And e.Y < lblAdjectives.Height Then
                     lblAdjectives.ForeColor = System.Drawing.Color.Cyan
-                    WhichList = 3
+                    WhichList = Adjectives
                     RandomWord()
                 Else
                     lblAdjectives.ForeColor = System.Drawing.Color.Ivory
