@@ -20,7 +20,6 @@ Module WWDevCOM_h
         WordToMatch As String, _
         AllDefs(10) As String, _
         EditDefs(10) As String, _
-        tTest As String, _
         TotalDefs As Integer, _
         numDefs As Integer, _
         CurrentDef As Integer, _
@@ -175,7 +174,7 @@ Module WWDevCOM_h
             MyWWDev.Open(myPath & "\mlo.wwd")
 
             Dim i As Integer
-            For i = 0 To 7
+            For i = WWDNoun To WWDInterjection
                 'Get the information for this word.
                 MyWWDev.Lookup(lookupText, i, WWDAllSenses, True, False)
 
@@ -328,9 +327,8 @@ Module WWDevCOM_h
                 userword As String, _
                 DefCounter As Int32 = 0
 
-            ' WWDPlural - 1 is 12, giving slots 0 to 12: one comma-joined list per relation from
-            ' WWDSynonyms to WWDSimilar.
-            Dim TempRel(WWDPlural - 1) As String
+            ' Slots 0 to 12: one comma-joined list per relation from WWDSynonyms to WWDSimilar.
+            Dim TempRel(WWDSimilar) As String
 
             For i = WWDSynonyms To WWDSimilar
                 TempRel(i) = ""
@@ -480,34 +478,34 @@ Module WWDevCOM_h
                         ' counts.
                         z = TempRel(i).IndexOf(MainFrm.txtUserWord.Text)
                         If z >= 0 Then
-                            ' The cases follow the relation constants 0 to 12, in the same order
-                            ' as relNames in Dictionary.
+                            ' The cases follow the relation constants, in the same order as
+                            ' relNames in Dictionary.
                             Select Case i
-                                Case 0
+                                Case WWDSynonyms
                                     userword = userword & "Synonym, "
-                                Case 1
+                                Case WWDAntonyms
                                     userword = userword & "Antonym, "
-                                Case 2
+                                Case WWDAttributes
                                     userword = userword & "Attrib, "
-                                Case 3
+                                Case WWDCauses
                                     userword = userword & "Cause, "
-                                Case 4
+                                Case WWDDerived
                                     userword = userword & "Derived, "
-                                Case 5
+                                Case WWDEntails
                                     userword = userword & "Entail, "
-                                Case 6
+                                Case WWDParts
                                     userword = userword & "Part, "
-                                Case 7
+                                Case WWDTypeOf
                                     userword = userword & "Type of, "
-                                Case 8
+                                Case WWDTypes
                                     userword = userword & "Type, "
-                                Case 9
+                                Case WWDPartOf
                                     userword = userword & "Part of, "
-                                Case 10
+                                Case WWDParticiple
                                     userword = userword & "Participle, "
-                                Case 11
+                                Case WWDSeeAlso
                                     userword = userword & "See also, "
-                                Case 12
+                                Case WWDSimilar
                                     userword = userword & "Similar, "
 
                             End Select
