@@ -152,7 +152,7 @@ Module WWDevCOM_h
                                         "See also", _
                                         "Similar"}
 
-            Dim juststring As String = ""
+            Dim rootWord As String = ""
 
             ' One entry per word type from WWDNoun (0) to WWDInterjection (7), matching the loop
             ' below. WWDOtherType (8) is never queried.
@@ -184,7 +184,7 @@ Module WWDevCOM_h
                 If nSenses > 0 Then
 
                     str = str & rootNames(i)
-                    juststring = lookupText
+                    rootWord = lookupText
 
                     ' Only nouns, verbs and adjectives have root and irregular relations. Adding
                     ' the word-type offset keeps them aligned: a verb (1) uses root relation 21
@@ -198,18 +198,18 @@ Module WWDevCOM_h
                         ' The root replaces the word only when there is exactly one. With none or
                         ' several, the word as typed is shown.
                         If nRoots = 1 Then
-                            MyWWDev.GetRelated(rootRel, 0, juststring)
+                            MyWWDev.GetRelated(rootRel, 0, rootWord)
                         End If
 
                     End If
 
-                    str = str & juststring
+                    str = str & rootWord
 
                     If i <= WWDAdj Then
                         ' This lookup switches the current entry to the root word. The per-sense
                         ' Lookup below switches back to lookupText, so it must stay inside the
                         ' sense loop.
-                        MyWWDev.Lookup(juststring, i, WWDAllSenses, True, False)
+                        MyWWDev.Lookup(rootWord, i, WWDAllSenses, True, False)
                         'get all the irregular roots
                         irregularRel = WWDIrregularNouns + (i - WWDNoun)
                         MyWWDev.GetCount(irregularRel, nRoots)

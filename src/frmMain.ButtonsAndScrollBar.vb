@@ -425,16 +425,15 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' The parameter WhichScroll is a control and hides the field of the same name in this method.
     ''' Lines drawn through CreateGraphics are not kept, so the next repaint of the panel removes
     ''' them.
     ''' </summary>
-    Private Sub PaintScrollBacks(ByVal WhichScroll As Control, ByVal TurnOn As Boolean, ByVal tTop As Integer, ByVal tBot As Integer, ByVal tLeft As Integer)
+    Private Sub PaintScrollBacks(ByVal ScrollPanel As Control, ByVal TurnOn As Boolean, ByVal tTop As Integer, ByVal tBot As Integer, ByVal tLeft As Integer)
         Dim myPen As New Pen(Color.Black, 2)
-        Dim Tgraphic As System.Drawing.Graphics = WhichScroll.CreateGraphics()
+        Dim Tgraphic As System.Drawing.Graphics = ScrollPanel.CreateGraphics()
         ' The full-height centre line is drawn in black first, which erases any earlier highlight
         ' before the new segment is drawn.
-        Tgraphic.DrawLine(myPen, CInt(WhichScroll.Width / 2), 0, CInt(WhichScroll.Width / 2), WhichScroll.Height)
+        Tgraphic.DrawLine(myPen, CInt(ScrollPanel.Width / 2), 0, CInt(ScrollPanel.Width / 2), ScrollPanel.Height)
         myPen.Dispose()
         If TurnOn Then
             myPen = New Pen(Color.Lime, 2)

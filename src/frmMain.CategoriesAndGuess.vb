@@ -488,7 +488,7 @@ Partial Public Class frmMain
     ''' Grabbing at (10, 5) and moving to (14, 5) in client coordinates shifts the form 4 pixels
     ''' right, which puts the grab point back under the pointer.
     ''' </summary>
-    Private Sub Form1_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub frmMain_MouseMove(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         If Not RhymeIsOn Then
             If eventArgs.Button = System.Windows.Forms.MouseButtons.Left Then
                 Me.Location = New System.Drawing.Point(Me.Left + (eventArgs.X - Xpos), Me.Top + (eventArgs.Y - Ypos))
@@ -499,7 +499,7 @@ Partial Public Class frmMain
     ''' This records the grab offset that MouseMove subtracts, so it must run on each press before a
     ''' drag. While RhymeIsOn the offset is not updated.
     ''' </summary>
-    Private Sub Form1_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub frmMain_MouseDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         If Not RhymeIsOn Then
             Xpos = eventArgs.X
             Ypos = eventArgs.Y

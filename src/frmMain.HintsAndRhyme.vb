@@ -215,14 +215,14 @@ Partial Public Class frmMain
         Dim X As Integer
         Dim AlternateImage As Boolean
         ' Holds up to 11 stressed endings, one per matching pronunciation line.
-        Dim EmotionArray(10) As String
-        Dim EmotionArrayCount As Integer
+        Dim StressedEndings(10) As String
+        Dim StressedEndingCount As Integer
         Dim index, WordSearch As Integer
         Dim WordPosition As Integer
-        Dim IsEmotional As Boolean = False
+        Dim HasStressedEnding As Boolean = False
         AlternateImage = False
         Dim i As Integer
-        EmotionArrayCount = 0
+        StressedEndingCount = 0
 
         Dim ResultLine As String  'used for capture info from the file
 
@@ -299,7 +299,7 @@ Partial Public Class frmMain
             TotalPerfect = 0
             TotalNearPerfect = 0
 
-            'Use emotional category to establish emotional relation
+            'The word's stressed endings decide which words rhyme with it
             'first we load wordmatchs first letter file into array
             FileOpen(3, myPath & "\W\" & lookFor, OpenMode.Input, OpenAccess.Default, OpenShare.Default)
             Do Until EOF(3)
@@ -324,28 +324,28 @@ Partial Public Class frmMain
                         CheckLine = tempArry2(WordSearch) & CheckLine
                         WordSearch -= 1
                     Loop While tempArry2(WordSearch) <> " "
-                    'load into emotion array
-                    EmotionArray(EmotionArrayCount) = CheckLine
-                    EmotionArrayCount += 1
-                    'if a match is found then this word is used to find emotional relations
-                    IsEmotional = True
+                    'load into the stressed endings
+                    StressedEndings(StressedEndingCount) = CheckLine
+                    StressedEndingCount += 1
+                    'if a match is found then this word's endings are used to find rhymes
+                    HasStressedEnding = True
                 End If
             Loop
             FileClose(3)
 
-            If IsEmotional Then
+            If HasStressedEnding Then
                 ' The second pass reads the whole dictionary and compares every line with each
                 ' stored ending.
                 FileOpen(4, myPath & "\W\CMU", OpenMode.Input, OpenAccess.Default, OpenShare.Default)
                 Dim EndOfWordPart As Integer
                 Dim EndOfWordPart2 As Integer
                 Dim FirstPartOfLine As String
-                Dim PhoneOfWord As String
+                Dim DrawnSlot As String
                 Dim SubPartOfLine As String
                 Dim TempCheckString As String
-                Dim NumbRhymes As Integer
+                Dim UnstressedCount As Integer
                 Dim AlreadyListed As Boolean
-                Dim NumbOfSyl As Integer
+                Dim DoubleSpace As Integer
                 Dim index2 As Integer
 
                 Do Until EOF(4)
@@ -368,13 +368,13 @@ Partial Public Class frmMain
 
                     ResultLine = CheckLine
                     Dim CheckLine2 As String = CheckLine
-                    Dim Apostraphy As Char = "0"c
+                    Dim UnstressedDigit As Char = "0"c
 
 
-                    If EmotionArrayCount > 0 Then
-                        For index = 0 To EmotionArrayCount - 1
-                            'If found in the emotion array then a relation or emotion is present.
-                            If CheckLine.EndsWith(EmotionArray(index)) Then
+                    If StressedEndingCount > 0 Then
+                        For index = 0 To StressedEndingCount - 1
+                            'A line that ends with a stored ending is a perfect rhyme.
+                            If CheckLine.EndsWith(StressedEndings(index)) Then
                                 EndOfWordPart = CheckLine.IndexOf("  ")  'get first double blank of line
                                 WordSearch = CheckLine.IndexOf("(")  'looking for parentheses
 
@@ -402,12 +402,12 @@ Partial Public Class frmMain
                             End If
                         Next
                     End If
-                    If EmotionArrayCount > 0 Then
+                    If StressedEndingCount > 0 Then
 
-                        For index = 0 To EmotionArrayCount - 1
-                            'this divides a given iteration of the emotion array into main word and the rest
+                        For index = 0 To StressedEndingCount - 1
+                            'this divides a stored ending into its stressed vowel and the rest
 
-                            tempArry = EmotionArray(index).Split(CChar(" "))
+                            tempArry = StressedEndings(index).Split(CChar(" "))
                             FirstPartOfLine = tempArry(0)
                             SubPartOfLine = ""
                             WordSearch = 0
@@ -430,14 +430,14 @@ Partial Public Class frmMain
                             ' In the candidate, this counts '0' digits from the stressed vowel on.
                             ' With exactly one, EndOfWordPart2 becomes the number of phonemes
                             ' between the vowel and that phoneme, to be compared with WordSearch.
-                            NumbRhymes = 0
+                            UnstressedCount = 0
                             If WordPosition >= 0 Then
                                 For X = WordPosition To CheckLine2.Length - 1
-                                    If CheckLine2.Chars(X) = Apostraphy Then
-                                        NumbRhymes += 1
+                                    If CheckLine2.Chars(X) = UnstressedDigit Then
+                                        UnstressedCount += 1
                                     End If
                                 Next
-                                If NumbRhymes = 1 Then
+                                If UnstressedCount = 1 Then
                                     tempArry = CheckLine2.Split(CChar(" "))
                                     For index2 = 1 To tempArry.Length - 1
                                         If Object.Equals(tempArry(index2), FirstPartOfLine) Then
@@ -446,7 +446,7 @@ Partial Public Class frmMain
                                         End If
                                     Next
                                     For X = index2 To tempArry.Length - 1
-                                        If tempArry(X).IndexOf(Apostraphy) >= 0 Then
+                                        If tempArry(X).IndexOf(UnstressedDigit) >= 0 Then
                                             EndOfWordPart2 = X - index2 - 1
                                             Exit For
                                         End If
@@ -454,14 +454,14 @@ Partial Public Class frmMain
                                 End If
                             End If
 
-                            NumbOfSyl = CheckLine.IndexOf("  ")
-                            If NumbOfSyl >= 0 Then
+                            DoubleSpace = CheckLine.IndexOf("  ")
+                            If DoubleSpace >= 0 Then
                                 ' A near rhyme needs all of these: the same stressed vowel, the
                                 ' same tail, no stress-2 digit after the word part, at most one
                                 ' stress-0 phoneme after the vowel, and the same phoneme gap.
                                 ' Searching for "2" only from the double space keeps "(2)" in the
                                 ' word part from counting.
-                                If CheckLine2.IndexOf(FirstPartOfLine) >= 0 And CheckLine2.EndsWith(SubPartOfLine) And CheckLine.IndexOf("2", NumbOfSyl) < 0 And NumbRhymes < 2 And WordSearch = EndOfWordPart2 Then
+                                If CheckLine2.IndexOf(FirstPartOfLine) >= 0 And CheckLine2.EndsWith(SubPartOfLine) And CheckLine.IndexOf("2", DoubleSpace) < 0 And UnstressedCount < 2 And WordSearch = EndOfWordPart2 Then
                                     'Resultant word found on same line should have the same ending as matched word
                                     EndOfWordPart = CheckLine.IndexOf("  ")
                                     WordSearch = CheckLine.IndexOf("(")
@@ -509,14 +509,14 @@ Partial Public Class frmMain
                 If TotalPerfect > 0 Then
                     Do
                         'This chooses a random perfect rhyme
-                        PhoneOfWord = ""
+                        DrawnSlot = ""
                         For X = 1 To 3
-                            PhoneOfWord = PhoneOfWord & (Int(Rnd() * 10)).ToString
+                            DrawnSlot = DrawnSlot & (Int(Rnd() * 10)).ToString
                         Next
                         Do
-                            If PhoneOfWord.StartsWith("0") Then PhoneOfWord = PhoneOfWord.Remove(0, 1)
-                        Loop While PhoneOfWord.StartsWith("0")
-                    Loop Until Val(PhoneOfWord) < AllPerfect.Length And Val(PhoneOfWord) >= 0 And AllPerfect(CInt(Val(PhoneOfWord))) <> ""
+                            If DrawnSlot.StartsWith("0") Then DrawnSlot = DrawnSlot.Remove(0, 1)
+                        Loop While DrawnSlot.StartsWith("0")
+                    Loop Until Val(DrawnSlot) < AllPerfect.Length And Val(DrawnSlot) >= 0 And AllPerfect(CInt(Val(DrawnSlot))) <> ""
                     TotalPerfect -= 1
 
                     'Only need this because misc hints are on label layer
@@ -524,11 +524,11 @@ Partial Public Class frmMain
                     If lblDisplayFirstLetter.Visible Then lblDisplayFirstLetter.Hide()
 
                     'Now make it proper
-                    TempCheckString = UCase(AllPerfect(CInt(Val(PhoneOfWord))).Chars(0)) & LCase$((AllPerfect(CInt(Val(PhoneOfWord)))))
+                    TempCheckString = UCase(AllPerfect(CInt(Val(DrawnSlot))).Chars(0)) & LCase$((AllPerfect(CInt(Val(DrawnSlot)))))
                     TempCheckString = TempCheckString.Remove(1, 1)
 
                     lblUserResult.Text = TempCheckString
-                    AllPerfect(CInt(Val(PhoneOfWord))) = ""
+                    AllPerfect(CInt(Val(DrawnSlot))) = ""
                     If Not lblUserResult.Visible Then
                         lblUserResult.Show()
                     End If
@@ -540,14 +540,14 @@ Partial Public Class frmMain
                 ElseIf TotalNearPerfect > 0 Then
                     Do
                         'This chooses a random near perfect rhyme
-                        PhoneOfWord = ""
+                        DrawnSlot = ""
                         For X = 1 To 3
-                            PhoneOfWord = PhoneOfWord & (Int(Rnd() * 10)).ToString
+                            DrawnSlot = DrawnSlot & (Int(Rnd() * 10)).ToString
                         Next
                         Do
-                            If PhoneOfWord.StartsWith("0") Then PhoneOfWord = PhoneOfWord.Remove(0, 1)
-                        Loop While PhoneOfWord.StartsWith("0")
-                    Loop Until Val(PhoneOfWord) < AllNearPerfect.Length And Val(PhoneOfWord) >= 0 And AllNearPerfect(CInt(Val(PhoneOfWord))) <> ""
+                            If DrawnSlot.StartsWith("0") Then DrawnSlot = DrawnSlot.Remove(0, 1)
+                        Loop While DrawnSlot.StartsWith("0")
+                    Loop Until Val(DrawnSlot) < AllNearPerfect.Length And Val(DrawnSlot) >= 0 And AllNearPerfect(CInt(Val(DrawnSlot))) <> ""
                     TotalNearPerfect -= 1
 
                     'Only need this because misc hints are on label layer
@@ -555,11 +555,11 @@ Partial Public Class frmMain
                     If lblDisplayFirstLetter.Visible Then lblDisplayFirstLetter.Hide()
 
                     'Now make it proper
-                    TempCheckString = UCase(AllNearPerfect(CInt(Val(PhoneOfWord))).Chars(0)) & LCase$((AllNearPerfect(CInt(Val(PhoneOfWord)))))
+                    TempCheckString = UCase(AllNearPerfect(CInt(Val(DrawnSlot))).Chars(0)) & LCase$((AllNearPerfect(CInt(Val(DrawnSlot)))))
                     TempCheckString = TempCheckString.Remove(1, 1)
 
                     lblUserResult.Text = TempCheckString
-                    AllNearPerfect(CInt(Val(PhoneOfWord))) = ""
+                    AllNearPerfect(CInt(Val(DrawnSlot))) = ""
                     If Not lblUserResult.Visible Then
                         lblUserResult.Show()
                     End If

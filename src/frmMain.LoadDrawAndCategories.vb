@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
     
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim GrBut As System.Drawing.Bitmap
         ' Image slots run from 0 to 13, and the loop below fills them all. A new image needs a
         ' slot in both arrays and a loop bound that reaches it.

@@ -41,7 +41,7 @@ Partial Public Class frmMain
 
     Private components As System.ComponentModel.IContainer
 
-    Dim Xpos, Ypos, PageXPos, PageYpos, Lscroll, Flash As Integer
+    Dim Xpos, Ypos, PageYpos, Lscroll, Flash As Integer
     ''' <summary>
     ''' Holds the 14 images that form load reads, indexes 0 to 13.
     ''' </summary>
